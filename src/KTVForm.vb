@@ -1,0 +1,141 @@
+Partial Public Class KTVForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Each microphone 2 band declares the same set: a Panel, three ButtonX, three Labels,
+    ''' Freq/Gain/Q DomainUpDowns and a TrackBar, all sharing the band number as suffix. The bands
+    ''' appear here in the order 2, 8, 6, 1, 3, 7, 9, 4, so find a band by its suffix, not by its
+    ''' position.
+    ''' </summary>
+    Friend WithEvents Label321 As System.Windows.Forms.Label
+    Friend WithEvents Label322 As System.Windows.Forms.Label
+    Friend WithEvents Label323 As System.Windows.Forms.Label
+    ''' <summary>
+    ''' DomainUpDown items are strings, so Text or SelectedItem must be parsed before use as a
+    ''' number. SelectedIndex is -1 when the typed text matches no item.
+    ''' </summary>
+    Friend WithEvents Mic2FreqEQ2 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2GainEQ2 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2QEQ2 As System.Windows.Forms.DomainUpDown
+    ''' <summary>
+    ''' TrackBar.Value is an Integer kept within Minimum..Maximum. Any fractional gain must be
+    ''' scaled from that integer.
+    ''' </summary>
+    Friend WithEvents Mic2TrackBar2 As System.Windows.Forms.TrackBar
+    Friend WithEvents Panel45 As System.Windows.Forms.Panel
+    ''' <summary>
+    ''' WithEvents lets methods bind with a Handles clause. Renaming or removing one of these fields
+    ''' breaks those handlers at compile time. Assigning a new instance moves the bindings to it.
+    ''' </summary>
+    Friend WithEvents Mic2HS8 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2LS8 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2P8 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label324 As System.Windows.Forms.Label
+    Friend WithEvents Label325 As System.Windows.Forms.Label
+    Friend WithEvents Label326 As System.Windows.Forms.Label
+    Friend WithEvents Mic2FreqEQ8 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2GainEQ8 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2QEQ8 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2TrackBar8 As System.Windows.Forms.TrackBar
+    Friend WithEvents Panel46 As System.Windows.Forms.Panel
+    Friend WithEvents Mic2HS6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2LS6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2P6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label327 As System.Windows.Forms.Label
+    Friend WithEvents Label328 As System.Windows.Forms.Label
+    Friend WithEvents Label329 As System.Windows.Forms.Label
+    Friend WithEvents Mic2FreqEQ6 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2GainEQ6 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2QEQ6 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2TrackBar6 As System.Windows.Forms.TrackBar
+    Friend WithEvents Panel47 As System.Windows.Forms.Panel
+    Friend WithEvents Mic2HS1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2LS1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2P1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label330 As System.Windows.Forms.Label
+    Friend WithEvents Label331 As System.Windows.Forms.Label
+    Friend WithEvents Label332 As System.Windows.Forms.Label
+    Friend WithEvents Mic2FreqEQ1 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2GainEQ1 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2QEQ1 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2TrackBar1 As System.Windows.Forms.TrackBar
+    Friend WithEvents Panel48 As System.Windows.Forms.Panel
+    Friend WithEvents Mic2HS3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2LS3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2P3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label333 As System.Windows.Forms.Label
+    Friend WithEvents Label334 As System.Windows.Forms.Label
+    Friend WithEvents Label335 As System.Windows.Forms.Label
+    Friend WithEvents Mic2FreqEQ3 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2GainEQ3 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2QEQ3 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2TrackBar3 As System.Windows.Forms.TrackBar
+    Friend WithEvents Panel49 As System.Windows.Forms.Panel
+    Friend WithEvents Mic2HS7 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2LS7 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2P7 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label336 As System.Windows.Forms.Label
+    Friend WithEvents Label337 As System.Windows.Forms.Label
+    Friend WithEvents Label338 As System.Windows.Forms.Label
+    Friend WithEvents Mic2FreqEQ7 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2GainEQ7 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2QEQ7 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2TrackBar7 As System.Windows.Forms.TrackBar
+    Friend WithEvents Panel50 As System.Windows.Forms.Panel
+    Friend WithEvents Mic2HS9 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2LS9 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2P9 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label339 As System.Windows.Forms.Label
+    Friend WithEvents Label340 As System.Windows.Forms.Label
+    Friend WithEvents Label341 As System.Windows.Forms.Label
+    Friend WithEvents Mic2FreqEQ9 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2GainEQ9 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2QEQ9 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2TrackBar9 As System.Windows.Forms.TrackBar
+    Friend WithEvents Panel51 As System.Windows.Forms.Panel
+    Friend WithEvents Mic2HS4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2LS4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Mic2P4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label342 As System.Windows.Forms.Label
+    Friend WithEvents Label343 As System.Windows.Forms.Label
+    Friend WithEvents Label344 As System.Windows.Forms.Label
+    Friend WithEvents Mic2FreqEQ4 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2GainEQ4 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2QEQ4 As System.Windows.Forms.DomainUpDown
+    Friend WithEvents Mic2TrackBar4 As System.Windows.Forms.TrackBar
+    ''' <summary>
+    ''' These four labels carry no band suffix, so their role can only be found where they are
+    ''' placed or used.
+    ''' </summary>
+    Friend WithEvents Label281 As System.Windows.Forms.Label
+    Friend WithEvents Label282 As System.Windows.Forms.Label
+    Friend WithEvents Label284 As System.Windows.Forms.Label
+    Friend WithEvents Label283 As System.Windows.Forms.Label
+    Friend WithEvents SuperTabControlPanel3 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents MicAPic As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox40 As System.Windows.Forms.GroupBox
+    ''' <summary>
+    ''' Each noise-gate slider below has one of these labels beside it showing its live value. The
+    ''' slider and its label should be changed together.
+    ''' </summary>
+    Friend WithEvents NoiseADecTimeLable As System.Windows.Forms.Label
+    Friend WithEvents NoiseAAttTimeLable As System.Windows.Forms.Label
+    Friend WithEvents NoiseAThresholdLable As System.Windows.Forms.Label
+    Friend WithEvents Label262 As System.Windows.Forms.Label
+    Friend WithEvents Label263 As System.Windows.Forms.Label
+    Friend WithEvents Label264 As System.Windows.Forms.Label
+    ''' <summary>
+    ''' The three sliders are independent controls, so no ordering, such as attack below release, is
+    ''' enforced here.
+    ''' </summary>
+    Friend WithEvents NoiseADecTime As System.Windows.Forms.TrackBar
+    Friend WithEvents NoiseAAttTime As System.Windows.Forms.TrackBar
+    Friend WithEvents NoiseAThreshold As System.Windows.Forms.TrackBar
+    Friend WithEvents GroupBox41 As System.Windows.Forms.GroupBox
+    ''' <summary>
+    ''' The compressor's value labels sit in their own group box, separate from the noise gate's.
+    ''' </summary>
+    Friend WithEvents MicARatioLable As System.Windows.Forms.Label
+    Friend WithEvents MicADecTimeLable As System.Windows.Forms.Label
+    Friend WithEvents MicAAttTimeLable As System.Windows.Forms.Label
+End Class
