@@ -6,11 +6,7 @@ Partial Public Class KTVForm
 #Region "初始化数据结构"
     Public Delegate Sub InitData(ByVal ReadWorkMode As Boolean, ByVal ModifyKey As Boolean)
 
-    Public Delegate Sub DisConnectProcess(ByVal text As String)
-
     Public Delegate Sub SetMessageFormClose()
-
-    Public Delegate Sub SetTextCallback(ByVal [text] As String)
 
     Structure complex
         Dim real As Double

@@ -102,4 +102,16 @@ Partial Class KTVForm
     Friend WithEvents Panel84 As System.Windows.Forms.Panel
     Friend WithEvents Label605 As System.Windows.Forms.Label
     Friend WithEvents Label606 As System.Windows.Forms.Label
+    Friend WithEvents PaneEchoA As System.Windows.Forms.Panel
+    Friend WithEvents PaneEchoB As System.Windows.Forms.Panel
+    Friend WithEvents PaneRevA As System.Windows.Forms.Panel
+    Friend WithEvents PaneRevB As System.Windows.Forms.Panel
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents Panel108 As System.Windows.Forms.Panel
+    Friend WithEvents Panel109 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label259 As System.Windows.Forms.Label
+    Friend WithEvents CenMusicDelay As System.Windows.Forms.TrackBar
 End Class

@@ -138,4 +138,79 @@ Partial Public Class KTVForm
     Friend WithEvents MicARatioLable As System.Windows.Forms.Label
     Friend WithEvents MicADecTimeLable As System.Windows.Forms.Label
     Friend WithEvents MicAAttTimeLable As System.Windows.Forms.Label
+
+    Public WorkMode As Byte
+    Public USB_OK As Boolean
+    Private mHandle As Integer
+    Private VendorID As Integer = &H483
+    Private ProductID As Integer = &H5750
+    Private BufferOut(64) As Byte  'HID报告：报告ID加64字节
+    Private BufferIn(64) As Byte
+    Public SendDelay As Boolean
+    Public AutoKeyOK As Boolean
+    Private MusicEqData As Boolean
+    Private EQBypass() As Boolean
+    Private TypeArray As ArrayList
+    Private DelayArray As ArrayList
+    Private DelayLableArray As ArrayList
+    Private LimiterThredholdLableArray As ArrayList
+    Private LimiterAttTimeLableArray As ArrayList
+    Private LimiterDecTimeLableArray As ArrayList
+    Private NoiseGateThredholdArray As ArrayList
+    Private NoiseGateAttTimeArray As ArrayList
+    Private NoiseGateDecTimeArray As ArrayList
+    Private NoiseGateThredholdLableArray As ArrayList
+    Private NoiseGateAttTimeLableArray As ArrayList
+    Private NoiseGateDecTimeLableArray As ArrayList
+    Private LimiterAttackTime() As String
+    Private LimiterDecayTime() As String
+
+    ''' <summary>
+    ''' Loads the block that the serial link downloaded into RxBuf into the controls, as the end of
+    ''' UsbOpen does for the USB link.
+    ''' </summary>
+    Public Sub Init(ByVal ReadWorkMode As Boolean, ByVal ModifyKey As Boolean)
+        If ReadWorkMode Then WorkMode = RxBuf(0)
+        SendEnable = False
+        ByteToStruct()
+        InitControlData()
+        EQoffset = CByte(EQoffsetTbl(PageIndex))
+        SendEnable = True
+    End Sub
+
+    ''' <summary>
+    ''' Makes the selected tab the current page and redraws its curve. The page's rows of H and
+    ''' their points are rebuilt from its controls, since all pages share them; nothing is sent.
+    ''' </summary>
+    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim PointCntTbl() As Byte = {9, 10, 11}
+        Dim savedSendEnable As Boolean = SendEnable
+        Dim savedEQno As Byte
+        Dim i As Integer
+        PageIndex = tabcontol.SelectedIndex
+        EQoffset = CByte(EQoffsetTbl(PageIndex))
+        EQcnt = 9
+        PointCnt = PointCntTbl(PageIndex)
+        BypassEQNo = PageIndex
+        savedEQno = EQnoTbl(PageIndex)
+
+        SendEnable = False
+        InitEQ = True
+        For i = 0 To EQcnt - 1
+            EQ_Changed(FreqArray(i + EQoffset), e)
+        Next
+        ' Point 9 is the page's high-pass, point 10 the bass low-pass.
+        If PageIndex = 1 Then
+            HLpf_Changed(HLpfFreqArray(0), e)
+        ElseIf PageIndex = 2 Then
+            HLpf_Changed(HLpfFreqArray(2), e)
+            HLpf_Changed(HLpfFreqArray(1), e)
+        End If
+        InitEQ = False
+        SendEnable = savedSendEnable
+
+        EQno = savedEQno
+        EQnoTbl(PageIndex) = EQno
+        DrawFreqResponse()
+    End Sub
 End Class

@@ -1,0 +1,3 @@
+Public Class MessageForm
+
+End Class
