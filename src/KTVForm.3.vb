@@ -304,6 +304,10 @@ Partial Public Class KTVForm
                 Thread.Sleep(30)
             End If
         End If
+        ' The serial link gets the same frame: FF 55, the length bytes and the checksum.
+        If SerialPort1.IsOpen And SendEnable And (Not My.Forms.SystemForm.PCRecall) Then
+            SerialPort1.Write(out, 0, length + 3)
+        End If
 
     End Sub
 

@@ -165,6 +165,116 @@ Partial Public Class KTVForm
     Private LimiterAttackTime() As String
     Private LimiterDecayTime() As String
 
+    Private Sub KTVForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim i, k As Integer
+        Dim f, p As Double
+
+        ReDim RxBuf(1379)
+        RX_LENGTH = 1362
+        ReDim TmpBuf(RX_LENGTH + 12)
+
+        ' 36 steps per octave from 1kHz at index 234, rounded to three significant digits.
+        ReDim FreqTable(419)
+        For k = 0 To 419
+            f = 1000 * 2 ^ ((k - 234) / 36)
+            p = 10 ^ (Math.Floor(Math.Log10(f)) - 2)
+            FreqTable(k) = CSng(Math.Round(f / p) * p)
+        Next
+        ' Q values 6 steps per octave, with 0.707 at index 10.
+        ReDim EQ_QTab(40)
+        For k = 0 To 40
+            f = 0.707 * 2 ^ ((k - 10) / 6)
+            p = 10 ^ (Math.Floor(Math.Log10(f)) - 2)
+            EQ_QTab(k) = CStr(Math.Round(f / p) * p)
+        Next
+        ' Crossover slope types: off, then Butterworth of order 1 to 4, with the Q of each
+        ' second-order section.
+        SectionsTab = New Integer() {0, 1, 2, 3, 4}
+        Qbuf = New Double(,) {{0, 0}, {0, 0}, {0.7071, 0}, {1.0, 0}, {0.5412, 1.3066}}
+
+        EQoffsetTbl = New Object() {0, 9, 18}
+        ReDim EQnoTbl(2)
+        ReDim EQType(26)
+        ReDim BypassEQFlag(2)
+        ReDim H(23, NF)
+        ReDim XY(419)
+        ReDim CurXY(839)
+        ReDim Rect(21)
+        ReDim EnableDrag(21)
+        ReDim QDrag(21)
+        ReDim OldPosition(21)
+        For i = 0 To 21
+            Rect(i) = New Rectangle(0, 0, 14, 14)
+        Next
+        ReDim a(2)
+        ReDim b(2)
+        la = 2
+        lb = 2
+        ByteToStruct()
+        HeartBeatDisCnt = 2
+
+        FreqArray = New ArrayList
+        GainArray = New ArrayList
+        QArray = New ArrayList
+        GainTrabarArray = New ArrayList
+        LimiterThredholdArray = New ArrayList
+        LimiterAttTimeArray = New ArrayList
+        LimiterDecTimeArray = New ArrayList
+        LimiterThredholdLableArray = New ArrayList
+        LimiterAttTimeLableArray = New ArrayList
+        LimiterDecTimeLableArray = New ArrayList
+        HLpfFreqArray = New ArrayList
+        HLpfLableArray = New ArrayList
+        HLpfTypeArray = New ArrayList
+        MuteArray = New ArrayList
+        SoloArray = New ArrayList
+        InitFreqArray()
+        InitGainArray()
+        InitEQ_QArray()
+        InitLimiterArray()
+        InitHLpfArray()
+        InitMuteArray()
+
+        Mode.SelectedIndex = 0
+        Location1.SelectedIndex = 0
+        SubMode.SelectedIndex = 0
+        AddHandler Mode.SelectedIndexChanged, AddressOf Mode_SelectedIndexChanged
+        AddHandler Location1.SelectedIndexChanged, AddressOf Location1_SelectedIndexChanged
+        AddHandler SubMode.SelectedIndexChanged, AddressOf SubMode_SelectedIndexChanged
+
+        EQBypassArray = New ArrayList From {EQBypassMusic, EQBypassSur, BYPASS_OUT2}
+        For Each bt As Button In EQBypassArray
+            AddHandler bt.Click, AddressOf BypassEQ_Click
+        Next
+        AddHandler EQResetMusic.Click, AddressOf ResetEQ_Click
+        AddHandler EQResetSur.Click, AddressOf ResetEQ_Click
+        AddHandler RESET_OUT2.Click, AddressOf ResetEQ_Click
+        PicArray = New ArrayList From {MusicPic, HiPic, LoPic}
+        For Each pic As PictureBox In PicArray
+            AddHandler pic.MouseDown, AddressOf Pic_MouseDown
+            AddHandler pic.MouseMove, AddressOf Pic_MouseMove
+            AddHandler pic.MouseUp, AddressOf Pic_MouseUp
+        Next
+        AddHandler tabcontol.SelectedIndexChanged, AddressOf TabControl1_SelectedIndexChanged
+
+        UartHeartBeatTimer = New Timers.Timer(500)
+        AddHandler UartHeartBeatTimer.Elapsed, AddressOf UartHeartBeatTimer_Tick
+        UartHeartBeatTimer.Start()
+        NoticeTimer1 = New Timers.Timer(3000)
+        AddHandler NoticeTimer1.Elapsed, AddressOf NoticeTimer1_Tick
+
+        SysName = MainForm.Text
+        Dim path As String = Directory.GetCurrentDirectory() + "\audio.presets\kq.sys"
+        If File.Exists(path) Then Language_Change(CBool(File.ReadAllText(path).Trim()))
+        OnPlugged(HIDDLLInterface.hidGetHandle(VendorID, ProductID))
+
+        TabControl1_SelectedIndexChanged(tabcontol, e)
+    End Sub
+
+    Private Sub KTVForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        UartHeartBeatTimer.Stop()
+    End Sub
+
     ''' <summary>
     ''' Loads the block that the serial link downloaded into RxBuf into the controls, as the end of
     ''' UsbOpen does for the USB link.
