@@ -175,13 +175,10 @@ Partial Public Class KTVForm
         ' IIR 2nd section
         If sections <> 1 Then
             For i = 0 To CInt((sections / 2) - 1)
-                If Q = 0 Then
-                    Q = Qbuf(type, i)
-                End If
-
                 ' a and b are the form's shared coefficient arrays. Each stage overwrites them, so
-                ' each stage must be run through freqz before the next one is generated.
-                second_coefgen((lowpass + 1), freq, Q, 0.0, a, b)
+                ' each stage must be run through freqz before the next one is generated. A Q of 0
+                ' takes each section's own Q from Qbuf.
+                second_coefgen((lowpass + 1), freq, If(Q = 0, Qbuf(type, i), Q), 0.0, a, b)
                 ' make a response
                 freqz(a, b, h1, N)
                 For k = 0 To 419
