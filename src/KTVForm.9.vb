@@ -561,9 +561,9 @@ Partial Public Class KTVForm
         Dim path As String
         English = Eng
         Dim CurWorkPath As String = Directory.GetCurrentDirectory()
-        ' The path is relative to the current working directory, not the program folder.
-        ' audio.presets must exist, or StreamWriter throws DirectoryNotFoundException. The file is
+        ' The path is relative to the current working directory, not the program folder. The file is
         ' overwritten with "True" or "False".
+        Directory.CreateDirectory(CurWorkPath + "\audio.presets")
         path = CurWorkPath + "\audio.presets\kq.sys"
         Dim objIniFile As New StreamWriter(path)
         ' English is already updated at this point. If the write throws, the labels below keep the
