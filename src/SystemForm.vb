@@ -64,7 +64,7 @@ Public Class SystemForm
             Exit Sub
         End If
         For Each fil As String In file
-            filename = Mid(fil, InStrRev(fil, "\") + 1)
+            filename = Path.GetFileName(fil)
             If filename = PCModeName.Text & ".audio" Then
                 If MsgBox(filefind & filename & "’？", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
                     Exit Sub
@@ -102,7 +102,7 @@ Public Class SystemForm
         fileDir &= "\audio.presets"  '获取当前目录
         file = System.IO.Directory.GetFiles(fileDir)  '获取所有文件
         For Each fil As String In file                            ' 循环处理每个文件
-            filename = Mid(fil, InStrRev(fil, "\") + 1)
+            filename = Path.GetFileName(fil)
             filepath = Mid(filename, InStrRev(filename, ".") + 1)
             If filepath = "audio" Then
                 ListView1.Items.Add(CStr(X + 1))
