@@ -210,13 +210,12 @@ Partial Class SystemForm
         Me.GroupBox3.Controls.Add(Me.DeviceModeName)
         Me.GroupBox3.Controls.Add(Me.Label3)
         Me.GroupBox3.Controls.Add(Me.Label2)
-        Me.GroupBox3.Location = New System.Drawing.Point(18, 305)
+        Me.GroupBox3.Location = New System.Drawing.Point(432, 12)
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Size = New System.Drawing.Size(50, 133)
+        Me.GroupBox3.Size = New System.Drawing.Size(230, 133)
         Me.GroupBox3.TabIndex = 2
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "修改设备模式"
-        Me.GroupBox3.Visible = False
         '
         'NewKey
         '
@@ -371,7 +370,7 @@ Partial Class SystemForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(435, 443)
+        Me.ClientSize = New System.Drawing.Size(674, 443)
         Me.Controls.Add(Me.PcPresetGrp)
         Me.Controls.Add(Me.GroupBox3)
         Me.Controls.Add(Me.GroupBox1)
