@@ -167,25 +167,20 @@ Partial Public Class KTVForm
 
     Private Sub KTVForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i, k As Integer
-        Dim f, p As Double
 
         ReDim RxBuf(1379)
         RX_LENGTH = 1362
         ReDim TmpBuf(RX_LENGTH + 12)
 
-        ' 36 steps per octave from 1kHz at index 234, rounded to three significant digits.
+        ' 36 steps per octave from 1kHz at index 234.
         ReDim FreqTable(419)
         For k = 0 To 419
-            f = 1000 * 2 ^ ((k - 234) / 36)
-            p = 10 ^ (Math.Floor(Math.Log10(f)) - 2)
-            FreqTable(k) = CSng(Math.Round(f / p) * p)
+            FreqTable(k) = CSng(ThreeDigits(1000 * 2 ^ ((k - 234) / 36)))
         Next
         ' Q values 6 steps per octave, with 0.707 at index 10.
         ReDim EQ_QTab(40)
         For k = 0 To 40
-            f = 0.707 * 2 ^ ((k - 10) / 6)
-            p = 10 ^ (Math.Floor(Math.Log10(f)) - 2)
-            EQ_QTab(k) = CStr(Math.Round(f / p) * p)
+            EQ_QTab(k) = CStr(ThreeDigits(0.707 * 2 ^ ((k - 10) / 6)))
         Next
         ' Crossover slope types: off, then Butterworth of order 1 to 4, with the Q of each
         ' second-order section.
@@ -270,6 +265,12 @@ Partial Public Class KTVForm
 
         TabControl1_SelectedIndexChanged(tabcontol, e)
     End Sub
+
+    ''' <summary>Rounds a positive value to three significant digits.</summary>
+    Private Function ThreeDigits(ByVal value As Double) As Double
+        Dim unit As Double = 10 ^ (Math.Floor(Math.Log10(value)) - 2)
+        Return Math.Round(value / unit) * unit
+    End Function
 
     Private Sub KTVForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         UartHeartBeatTimer.Stop()
