@@ -172,6 +172,7 @@ Public Class SystemForm
         KTVForm.RecallData()
         filestreamr.Close()
         KTVForm.SendDelay = False
+        KTVForm.SendEnable = True
         If KTVForm.English Then
             MsgBox("Call parameters " & PCModeName.Text & " Successfully!")
         Else

@@ -75,6 +75,9 @@ Public Class PanelTests
         Dim recall = Sent()
         Assert.Equal(10, recall.Length)
         Assert.StartsWith("00 FF 55 3D 31 09", recall(9))
+        ' The preset kept the current Mode, POSIT and Sub, so only the load itself can let changes out again.
+        Run(Sub() KTV.MusicVolTrack.Value = 90)
+        Assert.StartsWith("00 FF 55 04 01 00 5A 5F", Sent().Single())
     End Sub
 
     <Fact>
