@@ -268,6 +268,7 @@ Partial Public Class KTVForm
                     SerialPort1.Open()                 '如执行失败进入catch语句
                 Catch ex As Exception
                     MainForm.Text = SysName + Str(i) + "打开失败，请检查！"
+                    If i = Str.Length - 1 Then Exit Sub
                     Continue For
                 End Try
                 SendEnable = True
