@@ -86,7 +86,7 @@ Partial Public Class KTVForm
 
         For j = 0 To HLpfFreqArray.Count - 1
             ' Slots 0, 3, 4 and 15 sit at bytes 836, 842, 844 and 866, and the WorkMode branch
-            ' below writes them from separate controls.
+            ' below writes them, 3, 4 and 15 from separate controls.
             If (j = 0 Or j = 3 Or j = 4 Or j = 15) Then
                 Continue For
             End If
@@ -282,6 +282,7 @@ Partial Public Class KTVForm
                 End If
             Next
 
+            temp = HLpfFreqArray(0).Value
             RxBuf(836) = temp And &HFF
             RxBuf(837) = temp >> 8 And &HFF
             temp = CenHpf.Value
@@ -398,6 +399,7 @@ Partial Public Class KTVForm
             Next
 
 
+            temp = HLpfFreqArray(0).Value
             RxBuf(1344) = temp And &HFF
             RxBuf(1345) = temp >> 8 And &HFF
             temp = CenHpf.Value
