@@ -154,10 +154,6 @@ Partial Public Class KTVForm
                 Dim best, j As Integer
                 '将矩形拖到当前的位置，通过调整Location属性
                 LimRect(i).Location += p - LimOldPosition(i)
-                ' The reference point is taken from the clamped rectangle plus 5,5 rather than
-                ' from the mouse, so the next move is measured from where the handle actually
-                ' sits.
-                LimOldPosition(i) = LimRect(i).Location + New Size(5, 5)
 
                 If LimRect(0).Y < 9 Then
                     LimRect(0).Y = 9
@@ -173,6 +169,10 @@ Partial Public Class KTVForm
                     LimRect(1).Y = LimRect(0).Y
                 End If
                 LimRect(1).X = 130
+                ' The reference point is taken from the clamped rectangle plus 5,5 rather than
+                ' from the mouse, so the next move is measured from where the handle actually
+                ' sits.
+                LimOldPosition(i) = LimRect(i).Location + New Size(5, 5)
 
                 ' The handles use 2.2 pixels per dB. Handle 0 stays between Y 9 and 83, which
                 ' gives levels from about 13.9 down to -19.7. 14 - level then rounds to indices 0
