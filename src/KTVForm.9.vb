@@ -138,8 +138,8 @@ Partial Public Class KTVForm
         Dim modeindex As Integer = CInt(sender.tag)
         bufferOut(0) = &H3
         bufferOut(1) = &H3A
-        bufferOut(2) = 0
-        WorkMode = 0
+        bufferOut(2) = modeindex
+        WorkMode = modeindex
         SingDanceChange(False)
         RxBuf(0) = modeindex
         ControlInited = False
