@@ -593,6 +593,8 @@ Partial Public Class KTVForm
         Dim graph As Graphics
         graph = Graphics.FromImage(bmp)
         graph.Clear(Color.Black)
+        Dim labelFont As New Font("aril", 8, FontStyle.Bold)
+        Dim fillBrush As New SolidBrush(Color.FromArgb(104, 103, 104)), grayBrush As New SolidBrush(Color.LightGray)
         Dim i As Integer
         Dim pen As Pen
         Dim j As Integer
@@ -618,12 +620,13 @@ Partial Public Class KTVForm
             n = n - 1
         Next
 
-        graph.FillClosedCurve(New SolidBrush(Color.FromArgb(104, 103, 104)), CurXY)
+        graph.FillClosedCurve(fillBrush, CurXY)
 
         '==========================================================
         '..Draw the coordinate 
         pen = New Pen(Color.LightGray, 1)
         graph.DrawRectangle(pen, New Rectangle(40, 10, 1260, 360))
+        pen.Dispose()
         pen = New Pen(Color.Gray, 0.5)
 
         ' Draw and make up the dB scale of y-axia
@@ -636,14 +639,14 @@ Partial Public Class KTVForm
         ' 0 to 6.
         For j = 3 To 363 Step 60
 
-            graph.DrawString(DivStr(j / 60), New Font("aril", 8, FontStyle.Bold), New SolidBrush(Color.LightGray), 0, j)
+            graph.DrawString(DivStr(j / 60), labelFont, grayBrush, 0, j)
         Next
 
         ' Draw and make up the Frequency scale of x-axia
         Dim FreqStr() As String = {"20Hz", " 50Hz", " 100Hz", "200Hz", "500Hz", "1kHz", "2kHz", "5kHz", "10kHz", "20kHz"}
         Dim FreqLabel() As Integer = {95, 190, 259, 335, 427, 503, 573, 673, 740, 810}
         For j = 0 To 9
-            graph.DrawString(FreqStr(j), New Font("aril", 8, FontStyle.Bold), New SolidBrush(Color.LightGray), FreqLabel(j) * 1.5 - 8 - 3, 355)
+            graph.DrawString(FreqStr(j), labelFont, grayBrush, FreqLabel(j) * 1.5 - 8 - 3, 355)
         Next
 
         '' Draw vertical dot line for reference
@@ -689,6 +692,7 @@ Partial Public Class KTVForm
             XY(idx).Y = y '...decreasing 
         Next idx
 
+        pen.Dispose()
         pen = New Pen(Color.FromArgb(16, 255, 16), 2)
         graph.DrawCurve(pen, XY, 1)
         '==========================================================
@@ -702,6 +706,7 @@ Partial Public Class KTVForm
             str = CStr(nn + 1)
 
             ' PointColor has 22 entries, which limits PointCnt to 22.
+            pen.Dispose()
             pen = New Pen(PointColor(nn), 1)
             graph.DrawRectangle(pen, Rect(nn))
 
@@ -735,20 +740,27 @@ Partial Public Class KTVForm
                 i = Rect(nn).X - 3
             End If
 
-            graph.DrawString(str, New Font("aril", 8, FontStyle.Bold), br, i, j)
+            graph.DrawString(str, labelFont, br, i, j)
+            br.Dispose()
 
         Next
 
         If BypassEQFlag(BypassEQNo) Then
-            Dim bypassBrush As New SolidBrush(Color.Red)
-            graph.DrawString("EQ BYPASS", New Font("aril", 30, FontStyle.Bold), bypassBrush, 556, 150)
+            Using bypassBrush As New SolidBrush(Color.Red), bypassFont As New Font("aril", 30, FontStyle.Bold)
+                graph.DrawString("EQ BYPASS", bypassFont, bypassBrush, 556, 150)
+            End Using
 
         End If
 
         pen.Dispose()
+        labelFont.Dispose()
+        fillBrush.Dispose()
+        grayBrush.Dispose()
         graph.Dispose()
         '..Start the display of spectrogram
+        Dim oldImage As Image = PicArray.Item(PageIndex).Image
         PicArray.Item(PageIndex).Image = bmp
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
 #End Region

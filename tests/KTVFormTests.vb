@@ -147,11 +147,14 @@ Public Class KTVFormTests
         Connect()
         Run(Sub()
                 KTV.tabcontol.SelectedIndex = 1
+                Dim before = KTV.HiPic.Image
                 ' Band 1 of the treble page sits at x 138, y 123 (index 360, 0dB).
                 Raise(KTV.HiPic, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 144, 130, 0))
                 Raise(KTV.HiPic, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 144, 72, 0))
                 Raise(KTV.HiPic, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 144, 72, 0))
                 Assert.Equal("6.0dB", KTV.SurGainEQ1.Text)
+                ' Each redraw releases the picture it replaces.
+                Assert.Throws(Of ArgumentException)(Function() before.Width)
                 KTV.tabcontol.SelectedIndex = 0
             End Sub)
         Assert.Contains(Sent(), Function(l) l.StartsWith("00 FF 55 09 03 09") AndAlso l.Substring(24, 5) = "2C 01")
