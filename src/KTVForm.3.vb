@@ -153,16 +153,16 @@ Partial Public Class KTVForm
 
             AddHandler obj.ValueChanged, AddressOf Delay_Changed
 
-            If (i = 0) Or (i = 10) Then
+            If (i = 0) Or (i = 8) Then
                 max = 250
                 len = 2.0!
-            ElseIf (i = 1) Or (i = 11) Then
+            ElseIf (i = 1) Or (i = 9) Then
                 max = 500
                 len = 2.0!
-            ElseIf (i = 2) Or (i = 12) Then
+            ElseIf (i = 2) Or (i = 10) Then
                 max = 200
                 len = 2.0!
-            ElseIf (i = 3) Or (i = 13) Then
+            ElseIf (i = 3) Or (i = 11) Then
                 max = 5000
                 len = 62.5!
             ElseIf (i = 7) Then
