@@ -418,11 +418,11 @@ Partial Public Class KTVForm
                 tstr = Microsoft.VisualBasic.Left(tstr, tstr.Length - 2)
                 If Microsoft.VisualBasic.Right(tstr, 1) = "k" Then
                     tstr = Microsoft.VisualBasic.Left(tstr, tstr.Length - 1)
-                    tstr = CDbl(tstr) * 1000
+                    If IsNumeric(tstr) Then tstr = CDbl(tstr) * 1000
                 End If
             ElseIf Microsoft.VisualBasic.Right(tstr, 1) = "k" Then
                 tstr = Microsoft.VisualBasic.Left(tstr, tstr.Length - 1)
-                tstr = CDbl(tstr) * 1000
+                If IsNumeric(tstr) Then tstr = CDbl(tstr) * 1000
             End If
             ' Each item must end in a two-character unit such as "hz", with an optional "k" before
             ' it. For example, "12khz" is read as 12000.

@@ -124,8 +124,10 @@ Public Class KTVFormTests
                                                       Raise(KTV.MusicGainEQ2, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
                                                       KTV.MusicQEQ2.Text = "wide"
                                                       Raise(KTV.MusicQEQ2, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                                                      KTV.MusicFreqEQ2.Text = "abck"
+                                                      Raise(KTV.MusicFreqEQ2, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
                                                   End Sub)
-        Assert.Equal(New String() {"请输入正确的增益格式，如：12或12db或-12db", "请输入正确的Q值格式，只能包含数字"}, messages)
+        Assert.Equal(New String() {"请输入正确的增益格式，如：12或12db或-12db", "请输入正确的Q值格式，只能包含数字", "请输入正确的频率格式，如：120或120hz或12khz"}, messages)
     End Sub
 
     <Fact>
