@@ -411,7 +411,6 @@ Partial Public Class KTVForm
                 Exit Sub
             End If
 
-            sender.SelectedIndex = 0
             pos = InStr(tstr, " ")
             If (pos <> 0) Then tstr = Microsoft.VisualBasic.Left(tstr, pos - 1)
             If Microsoft.VisualBasic.Right(tstr, 2) = "hz" Then
@@ -448,6 +447,7 @@ Partial Public Class KTVForm
                     mi = i
                 End If
             Next
+            sender.SelectedIndex = 0
             If mi <= sender.Items.Count - 1 Then
                 sender.SelectedIndex = mi
             End If
@@ -468,7 +468,6 @@ Partial Public Class KTVForm
                 Exit Sub
             End If
 
-            sender.SelectedIndex = 0
             pos = InStr(tstr, " ")
             If (pos <> 0) Then tstr = Microsoft.VisualBasic.Left(tstr, pos - 1)
             If Microsoft.VisualBasic.Right(tstr, 2) = "db" Then
@@ -492,6 +491,7 @@ Partial Public Class KTVForm
                     mi = i
                 End If
             Next
+            sender.SelectedIndex = 0
             If mi <= sender.Items.Count - 1 Then
                 sender.SelectedIndex = mi
             End If

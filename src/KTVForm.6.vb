@@ -42,8 +42,6 @@ Partial Public Class KTVForm
             If Microsoft.VisualBasic.Left(CurText, 1) = " " Then                      'Left original blank.
                 SendKeys.Send("{tab}")
                 Exit Sub
-            Else
-                sender.SelectedIndex = 0
             End If
             ' Text after the first blank is dropped, so "2.5 x" is compared as 2.5.
             flag = InStr(CurText, " ")
@@ -71,6 +69,7 @@ Partial Public Class KTVForm
 
                 End If
             Next SelectedIndex
+            sender.SelectedIndex = 0
             If ActualIndex <= sender.Items.Count - 1 Then
                 sender.SelectedIndex = ActualIndex
 
