@@ -65,7 +65,7 @@ Public Class SystemForm
         End If
         For Each fil As String In file
             filename = Path.GetFileName(fil)
-            If filename = PCModeName.Text & ".audio" Then
+            If filename = PCModeName.Text & If(Strings.Right(PCModeName.Text, 6) = ".audio", "", ".audio") Then
                 If MsgBox(filefind & filename & "’？", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
