@@ -521,15 +521,15 @@ Partial Public Class KTVForm
         End If
 
         Dim filename As String = OpenFileDialog1.FileName
-        Dim sw As New System.IO.StreamReader(filename)
+        Using sw As New System.IO.StreamReader(filename)
 
-        ' Reads RX_LENGTH + 1 lines, one buffer value per line in index order, which matches what
-        ' SavePreset writes.
-        For i As Integer = 0 To RX_LENGTH
-            RxBuf(i) = sw.ReadLine
-        Next
+            ' Reads RX_LENGTH + 1 lines, one buffer value per line in index order, which matches
+            ' what SavePreset writes.
+            For i As Integer = 0 To RX_LENGTH
+                RxBuf(i) = sw.ReadLine
+            Next
 
-        sw.Close()
+        End Using
 
         ' SendDelay stays True only while InitControlData updates the controls from the loaded
         ' buffer, and is cleared afterwards.

@@ -157,9 +157,11 @@ Public Class SystemForm
         filename = Mid(fileDir, InStrRev(fileDir, "\") + 1)
         ' Reads exactly RX_LENGTH + 1 lines, one byte per line, matching the count written when
         ' the preset was saved.
-        For i = 0 To KTVForm.RX_LENGTH
-            KTVForm.RxBuf(i) = CByte(filestreamr.ReadLine())           '读出文件
-        Next
+        Using filestreamr
+            For i = 0 To KTVForm.RX_LENGTH
+                KTVForm.RxBuf(i) = CByte(filestreamr.ReadLine())           '读出文件
+            Next
+        End Using
         KTVForm.ByteToStruct()
         KTVForm.SendEnable = False
         KTVForm.SendDelay = True
@@ -170,7 +172,6 @@ Public Class SystemForm
         KTVForm.InitControlData()
         PCRecall = False
         KTVForm.RecallData()
-        filestreamr.Close()
         KTVForm.SendDelay = False
         KTVForm.SendEnable = True
         If KTVForm.English Then
