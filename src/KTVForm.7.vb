@@ -86,7 +86,7 @@ Partial Public Class KTVForm
 
         For j = 0 To HLpfFreqArray.Count - 1
             ' Slots 0, 3, 4 and 15 sit at bytes 836, 842, 844 and 866, and the WorkMode branch
-            ' below writes them, 3, 4 and 15 from separate controls.
+            ' below writes them: 0 from its own trackbar, 3, 4 and 15 from separate controls.
             If (j = 0 Or j = 3 Or j = 4 Or j = 15) Then
                 Continue For
             End If
