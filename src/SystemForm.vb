@@ -95,7 +95,7 @@ Public Class SystemForm
     Public Sub ListViewShow()
         ListView1.Items.Clear()
         Dim filename As String
-        Dim filepath As String
+        Dim extension As String
         Dim file As String()
         Dim X As Integer = 0
         Dim fileDir As String = GetCurrentDirectory()
@@ -103,8 +103,8 @@ Public Class SystemForm
         file = System.IO.Directory.GetFiles(fileDir)  '获取所有文件
         For Each fil As String In file                            ' 循环处理每个文件
             filename = Path.GetFileName(fil)
-            filepath = Mid(filename, InStrRev(filename, ".") + 1)
-            If filepath = "audio" Then
+            extension = Mid(filename, InStrRev(filename, ".") + 1)
+            If extension = "audio" Then
                 ListView1.Items.Add(CStr(X + 1))
                 ' X counts only listed rows, so Items(X) is always the row just added.
                 ListView1.Items(X).SubItems.Add(filename)
@@ -113,10 +113,7 @@ Public Class SystemForm
         Next
     End Sub
 
-    ''' <summary>
-    ''' Runs on FormClosed, despite the name.
-    ''' </summary>
-    Private Sub SystemForm_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+    Private Sub SystemForm_FormClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         KTVForm.HeartBeatDisCnt = 2
     End Sub
 
@@ -137,7 +134,6 @@ Public Class SystemForm
     ''' </summary>
     Private Sub UploadToDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadToDevice.Click, ListView1.DoubleClick
         Dim fileDir As String
-        Dim filename As String
         Dim temp As String
         Dim i As Integer
         Dim filestreamr As StreamReader
@@ -154,7 +150,6 @@ Public Class SystemForm
         fileDir &= "\audio.presets"
         fileDir = fileDir & "\" & ListView1.Items(ListView1.SelectedItems.Item(0).Index).SubItems(1).Text
         filestreamr = New StreamReader(fileDir)
-        filename = Mid(fileDir, InStrRev(fileDir, "\") + 1)
         ' Reads exactly RX_LENGTH + 1 lines, one byte per line, matching the count written when
         ' the preset was saved.
         Using filestreamr
@@ -194,16 +189,16 @@ Public Class SystemForm
     Private Sub DeletePreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelectMode.Click
         Dim fileDir As String
         Dim temp As String
-        Dim termpcontinue As MsgBoxResult
+        Dim answer As MsgBoxResult
         If ListView1.SelectedItems.Count > 0 Then
             If KTVForm.English Then
                 temp = "Do you really want to delete this parameter?"
             Else
                 temp = "您确定要删掉该模式？"
             End If
-            termpcontinue = MsgBox(temp, MsgBoxStyle.YesNoCancel)
+            answer = MsgBox(temp, MsgBoxStyle.YesNoCancel)
             ' Only Yes deletes; No and Cancel leave the file.
-            If termpcontinue = MsgBoxResult.Yes Then
+            If answer = MsgBoxResult.Yes Then
                 fileDir = GetCurrentDirectory()
                 fileDir &= "\audio.presets"
                 fileDir = fileDir & "\" & ListView1.Items(ListView1.SelectedItems.Item(0).Index).SubItems(1).Text
