@@ -379,7 +379,7 @@ Partial Public Class KTVForm
         If chk Then
             '旁路 PEQ1-PEQ3  
             EQBypass(index + EQoffset) = True
-            For j = 0 To 419
+            For j = 0 To NF - 1
                 ' Bypass flattens this band's 420 curve points. H is indexed by the band without
                 ' EQoffset.
                 H(index, j) = 0

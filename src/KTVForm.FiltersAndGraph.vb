@@ -168,7 +168,7 @@ Partial Public Class KTVForm
         sections = SectionsTab(type)
 
         'Clear Array
-        For i = 0 To 419
+        For i = 0 To NF - 1
             H(num, i) = 0.0
         Next
 
@@ -181,7 +181,7 @@ Partial Public Class KTVForm
                 second_coefgen((lowpass + 1), freq, If(Q = 0, Qbuf(type, i), Q), 0.0, a, b)
                 ' make a response
                 freqz(a, b, h1, N)
-                For k = 0 To 419
+                For k = 0 To NF - 1
                     ' Cascaded stages multiply magnitudes, so their dB values add. A zero
                     ' magnitude gives -Infinity.
                     H(num, k) += 20.0 * Math.Log10(mabs(h1(k))) 'Log is unit, mag is dB interval
@@ -195,7 +195,7 @@ Partial Public Class KTVForm
 
             ' make a response for first_coef
             freqz(a, b, h1, N)
-            For k = 0 To 419
+            For k = 0 To NF - 1
                 H(num, k) += 20.0 * Math.Log10(mabs(h1(k))) 'Log is unit, mag is dB interval
             Next
         End If
@@ -283,7 +283,7 @@ Partial Public Class KTVForm
         SetCrossOver(lowpass, tempv, sublpf, Q, H, EQno)
         ' Type index 0 draws flat, whatever SetCrossOver computed.
         If HLpfTypeArray(idx).SelectedIndex = 0 Then
-            For k = 0 To 419
+            For k = 0 To NF - 1
                 H(EQno, k) = 0
             Next
         End If
@@ -603,7 +603,7 @@ Partial Public Class KTVForm
         Dim n As Integer
         '==========================================================
         '..Draw the frequency response, flip and fill
-        For i = 0 To 419
+        For i = 0 To NF - 1
             ' 10 px per dB with 0 dB at y = 130, so +12 dB sits on the top edge (y = 10) and -24
             ' dB on the bottom (y = 370).
             y = 130.0 - H(EQno, i) * 10.0 '35.0 ' y-axis 
@@ -613,8 +613,8 @@ Partial Public Class KTVForm
 
         ' The second half runs back from right to left along the 0 dB line. This closes the
         ' outline, so the fill covers the area between band EQno and 0 dB. CurXY needs 840 points.
-        n = 419
-        For i = NF To NF + 419
+        n = NF - 1
+        For i = NF To 2 * NF - 1
             CurXY(i).X = (n * 3) + 40 '...x-axis increasing 
             CurXY(i).Y = 130
             n = n - 1
@@ -686,7 +686,7 @@ Partial Public Class KTVForm
             Next
         Next
 
-        For idx = 0 To 419
+        For idx = 0 To NF - 1
             y = 130.0 - H(23, idx) * 10.0 '35.0 ' y-axis 
             XY(idx).X = (idx * 3) + 40 '...x-axis increasing 
             XY(idx).Y = y '...decreasing 
@@ -782,7 +782,7 @@ Partial Public Class KTVForm
         second_coefgen((type + 3), freq, Q, gain, a, b)
         ' make a response
         freqz(a, b, h1, N)
-        For i = 0 To 419
+        For i = 0 To NF - 1
             ' Assigns rather than adds, so each PEQ point owns one row of H.
             H(num, i) = 20.0 * Math.Log10(mabs(h1(i))) 'Log is unit, mag is dB interval
         Next i
@@ -808,7 +808,7 @@ Partial Public Class KTVForm
         'compute intry response 
         w1 = PI / n
         k = 0
-        For i = 0 To 419
+        For i = 0 To NF - 1
 
             'frequency scale margish calculation I measured a signal with 960,000 points 
             'the speed is 48kHz so 96 point/ms,one point is 10.41666667us, acturally 

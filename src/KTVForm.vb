@@ -173,8 +173,8 @@ Partial Public Class KTVForm
         ReDim TmpBuf(RX_LENGTH + 12)
 
         ' 36 steps per octave from 1kHz at index 234.
-        ReDim FreqTable(419)
-        For k = 0 To 419
+        ReDim FreqTable(NF - 1)
+        For k = 0 To NF - 1
             FreqTable(k) = CSng(ThreeDigits(1000 * 2 ^ ((k - 234) / 36)))
         Next
         ' Q values 6 steps per octave, with 0.707 at index 10.
@@ -192,8 +192,8 @@ Partial Public Class KTVForm
         ReDim EQType(26)
         ReDim BypassEQFlag(2)
         ReDim H(23, NF)
-        ReDim XY(419)
-        ReDim CurXY(839)
+        ReDim XY(NF - 1)
+        ReDim CurXY(2 * NF - 1)
         ReDim Rect(21)
         ReDim EnableDrag(21)
         ReDim QDrag(21)
