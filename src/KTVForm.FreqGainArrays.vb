@@ -218,7 +218,7 @@ Partial Public Class KTVForm
         Dim j As Integer
         Dim i As Integer
         Dim Gaindomain As DomainUpDown
-        Dim GianTracbar As TrackBar
+        Dim GainTrackBar As TrackBar
 
         For i = 0 To GainArray.Count - 1
             Gaindomain = GainArray(i)
@@ -281,28 +281,28 @@ Partial Public Class KTVForm
         GainTrabarArray.Add(GAIN_OUTTB29)
 
         For i = 0 To GainTrabarArray.Count - 1
-            GianTracbar = GainTrabarArray(i)
+            GainTrackBar = GainTrabarArray(i)
             ' Maximum must be raised before Value is set, because the TrackBar default Maximum of
             ' 10 would reject 240 with ArgumentOutOfRangeException. A value v means v*0.1 - 24 dB,
             ' so 240 is 0.0dB, matching list index 120.
-            GianTracbar.Maximum = 360
-            GianTracbar.Value = 240
+            GainTrackBar.Maximum = 360
+            GainTrackBar.Value = 240
             ' Attached after Value is set, so the default position does not raise
             ' GainTrackbarChanged.
-            AddHandler GianTracbar.ValueChanged, AddressOf GainTrackbarChanged
+            AddHandler GainTrackBar.ValueChanged, AddressOf GainTrackbarChanged
 
             If i < 9 Then
-                GianTracbar.Tag = i
+                GainTrackBar.Tag = i
             ElseIf i < 18 Then
-                GianTracbar.Tag = i - 9
+                GainTrackBar.Tag = i - 9
             ElseIf i < 27 Then
-                GianTracbar.Tag = i - 18
+                GainTrackBar.Tag = i - 18
             ElseIf i < 36 Then
-                GianTracbar.Tag = i - 27
+                GainTrackBar.Tag = i - 27
             ElseIf i < 45 Then
-                GianTracbar.Tag = i - 36
+                GainTrackBar.Tag = i - 36
             ElseIf i < 54 Then
-                GianTracbar.Tag = i - 45
+                GainTrackBar.Tag = i - 45
             End If
         Next
 
