@@ -482,8 +482,8 @@ Partial Public Class KTVForm
         ElseIf (PageIndex = 0) And (PageNo = 8) Then '低通
             type = 2
         End If
-        SetPEQ(type, FreqTable(freq + 34), EQ_QTab(q), (gain * 0.1 - 24), H, PageNo)
-        If MouseMove = False Then
+        SetPEQ(type, FreqTable(freq + 34), EQ_QTab(q), (gain * 0.1 - 24), H, index)
+        If DraggingPoint = False Then
             ' For example, freq 0 and gain 240 put the marker at x 135, y 123.
             Rect(PageNo).X = (freq + 34) * 3 + 40 - 7
             Rect(PageNo).Y = 360 - CInt(gain) + 3

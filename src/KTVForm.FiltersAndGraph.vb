@@ -48,7 +48,7 @@ Partial Public Class KTVForm
     Private SectionsTab() As Integer
     Private Qbuf(,) As Double
     Private CurQ As Integer
-    Private MouseMove As Boolean
+    Private DraggingPoint As Boolean
     Private BypassEQFlag() As Boolean
     Private BypassEQNo As Byte
     Private SYSREGn As SYSREG
@@ -255,7 +255,7 @@ Partial Public Class KTVForm
 
 
         '%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%% Processing the "PEQ band location" %%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%
-        If MouseMove = False Then
+        If DraggingPoint = False Then
             ' Skipped while Pic_MouseMove sets the trackbar, so the dragged point keeps the mouse
             ' X instead of snapping. Example: trackbar 0 gives freq 35 and X = 136.
             Rect(EQno).X = freq * 3 + 35 - 2 - 2   ' 2 is the width compensating
@@ -468,7 +468,7 @@ Partial Public Class KTVForm
         pt = New Point(e.X, e.Y)
         ' Stays True for the whole loop, so HLpf_Changed, when raised by the trackbar assignment
         ' below, leaves Rect where the mouse put it.
-        MouseMove = True
+        DraggingPoint = True
         For m = 0 To (PointCnt - 1)
 
             If EnableDrag(m) Then
@@ -559,7 +559,7 @@ Partial Public Class KTVForm
         ' Record the PEQ point on each page
         EQnoTbl(PageIndex) = EQno
 
-        MouseMove = False
+        DraggingPoint = False
     End Sub
 
     'release the eq point dragging
