@@ -421,7 +421,6 @@ Partial Public Class KTVForm
     End Sub
 
     Private Sub EQ_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim PageNo As Integer
         Dim freq As Integer
         Dim gain As Integer
         Dim type As Integer
@@ -433,7 +432,6 @@ Partial Public Class KTVForm
         If ((EQTypeButton = False) AndAlso (sender.SelectedIndex = -1)) Then Exit Sub
         Dim index As Integer = sender.tag
 
-        PageNo = sender.tag
         out(0) = 9
         out(1) = 3
         out(2) = index + EQoffset
@@ -458,35 +456,35 @@ Partial Public Class KTVForm
         out(7) = EQ_QTab.Length - 1 - CInt(objD.SelectedIndex)
         q = out(7)
 
-        type = EQType(PageNo + EQoffset)
+        type = EQType(index + EQoffset)
         out(8) = CByte(type)
-        EQno = PageNo
+        EQno = index
         EQnoTbl(PageIndex) = EQno
         ' Presets keep 7 bands per mode and 9 per location. Writes are skipped while InitEQ is
         ' set.
-        If (PageIndex = 0) And (PageNo < 7) And (InitEQ = False) Then
-            SYSREGn.Mode_Freq(SYSREGn.mode * 7 + PageNo) = freq
-            SYSREGn.Mode_Gain(SYSREGn.mode * 7 + PageNo) = gain
-            SYSREGn.Mode_Q(SYSREGn.mode * 7 + PageNo) = q
+        If (PageIndex = 0) And (index < 7) And (InitEQ = False) Then
+            SYSREGn.Mode_Freq(SYSREGn.mode * 7 + index) = freq
+            SYSREGn.Mode_Gain(SYSREGn.mode * 7 + index) = gain
+            SYSREGn.Mode_Q(SYSREGn.mode * 7 + index) = q
         End If
-        If (PageIndex = 2) And (PageNo < 9) And (InitEQ = False) Then
-            SYSREGn.Posit_Freq(SYSREGn.locate * 9 + PageNo) = freq
-            SYSREGn.Posit_Gain(SYSREGn.locate * 9 + PageNo) = gain
-            SYSREGn.Posit_Q(SYSREGn.locate * 9 + PageNo) = q
+        If (PageIndex = 2) And (index < 9) And (InitEQ = False) Then
+            SYSREGn.Posit_Freq(SYSREGn.locate * 9 + index) = freq
+            SYSREGn.Posit_Gain(SYSREGn.locate * 9 + index) = gain
+            SYSREGn.Posit_Q(SYSREGn.locate * 9 + index) = q
         End If
 
         ' out(8) is already filled, so this only changes the drawn curve: bands 7 and 8 of page 0
         ' draw as high-pass and low-pass.
-        If (PageIndex = 0) And (PageNo = 7) Then  '高通
+        If (PageIndex = 0) And (index = 7) Then  '高通
             type = 1
-        ElseIf (PageIndex = 0) And (PageNo = 8) Then '低通
+        ElseIf (PageIndex = 0) And (index = 8) Then '低通
             type = 2
         End If
         SetPEQ(type, FreqTable(freq + 34), EQ_QTab(q), (gain * 0.1 - 24), H, index)
         If DraggingPoint = False Then
             ' For example, freq 0 and gain 240 put the marker at x 135, y 123.
-            Rect(PageNo).X = (freq + 34) * 3 + 40 - 7
-            Rect(PageNo).Y = 360 - CInt(gain) + 3
+            Rect(index).X = (freq + 34) * 3 + 40 - 7
+            Rect(index).Y = 360 - CInt(gain) + 3
         End If
         DrawFreqResponse()
 
