@@ -258,7 +258,7 @@ Partial Public Class KTVForm
     End Sub
 
     Public Sub CommandSend(ByVal buf As Byte())
-        Dim i, j As Integer
+        Dim j As Integer
 
         Dim out(30) As Byte
         Dim len As Integer

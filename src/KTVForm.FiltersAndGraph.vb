@@ -90,7 +90,7 @@ Partial Public Class KTVForm
 
     Private Sub Delay_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DELAY_INA.ValueChanged
         Dim cmd(6) As Byte
-        Dim i, s As Integer
+        Dim i As Integer
 
 
         'HIGH LEVEL command
@@ -104,8 +104,7 @@ Partial Public Class KTVForm
 
         ' The label shows 0.021 ms per step (100 shows 2.1 ms). The raw step count is what is
         ' sent, and it must fit in a byte.
-        s = DELAY_INA.Value
-        cmd(3) = s
+        cmd(3) = DELAY_INA.Value
 
         CommandSend(cmd)
     End Sub
@@ -776,7 +775,7 @@ Partial Public Class KTVForm
     End Function
 
     Public Sub SetPEQ(ByVal type As Integer, ByVal freq As Double, ByVal Q As Double, ByVal gain As Double, ByRef H(,) As Double, num As Integer)
-        Dim i, k As Integer
+        Dim i As Integer
         Dim h1(NF) As complex
 
         second_coefgen((type + 3), freq, Q, gain, a, b)
