@@ -53,7 +53,7 @@ Partial Public Class KTVForm
     Private BypassEQNo As Byte
     Private SYSREGn As SYSREG
 
-#Region "throubar"
+#Region "trackbar"
     Private Sub Amp_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim cmd(4) As Byte
         Dim trb As TrackBar
@@ -126,7 +126,7 @@ Partial Public Class KTVForm
         ' 0.01636, so k is about 384000.
         k = w / Math.Tan(fc * PI / 192000.0)
 
-        If (type = 0) Then ' Low Pass Filter
+        If (type = 0) Then ' High Pass Filter
             ' Type 0 gives b0 = -b1, which puts a zero at DC and makes a high-pass shape.
             ' HLpf_Changed passes lowpass = 0 here for the points drawn as HPF.
             Leo = k
@@ -139,7 +139,7 @@ Partial Public Class KTVForm
             a(0) = 1.0
             a(1) = Reo / d
             a(2) = 0.0
-        Else  ' High Pass Filter
+        Else  ' Low Pass Filter
             ' Equal b0 and b1 put the zero at Nyquist. DC gain is (2w/d) / (1 + (w-k)/d) = 1,
             ' which makes a low-pass shape.
             Leo = w
