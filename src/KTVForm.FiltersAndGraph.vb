@@ -206,14 +206,13 @@ Partial Public Class KTVForm
     Private Sub HLpf_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim cmd(8) As Byte
         Dim freq As Integer
-        Dim sublpf As Single
+        Dim cornerFreq As Single
         Dim Q As Single
         Dim k As Integer
         Dim m As TrackBar
         Dim idx As Integer
-        Dim tempv As Integer
+        Dim slopeType As Integer
         Dim freqOffset As Integer = 35
-        Dim RectOffset As Integer
         Dim CrossOverOffset() As Integer = {9, 10, 9}
         Dim lowpass As Integer
 
@@ -228,7 +227,6 @@ Partial Public Class KTVForm
         '%%%%%%%%%%%%%%%%%%%%%%%%%%%%%% Low Level command %%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%
         'Get trackbar position
         m = HLpfFreqArray(idx)       'Find Out HighLPF freq by High LPF sender
-        RectOffset = 0               'Offset for wolferP,Sub and Balance freq location
 
 
         'Recover trackbar value to text value
@@ -238,14 +236,14 @@ Partial Public Class KTVForm
         freq = (m.Value + freqOffset)
         ' The trackbar value goes out little-endian without freqOffset, so 300 becomes &H2C, &H01.
         ' The offset of 35 is used only for the FreqTable lookup.
-        cmd(3) = CByte((m.Value + RectOffset) And &HFF)
-        cmd(4) = CByte(((m.Value + RectOffset) >> 8) And &HFF)
+        cmd(3) = CByte(m.Value And &HFF)
+        cmd(4) = CByte((m.Value >> 8) And &HFF)
 
         'Get the type 
         cmd(5) = HLpfTypeArray(idx).SelectedIndex
-        tempv = cmd(5)
+        slopeType = cmd(5)
 
-        sublpf = FreqTable(freq)
+        cornerFreq = FreqTable(freq)
 
         ' Point 9 draws the crossover of idx 0 and 2, and point 10 that of idx 1. Pic_MouseMove
         ' maps these points back to the same idx values, so both must change together. This also
@@ -266,7 +264,7 @@ Partial Public Class KTVForm
         If (idx = 2) Then
             ' SUB PHONE
             SYSREGn.Sub_HLPF_Freq(SYSREGn.subb) = m.Value
-            SYSREGn.Sub_HLPF_Type(SYSREGn.subb) = tempv
+            SYSREGn.Sub_HLPF_Type(SYSREGn.subb) = slopeType
 
         End If
 
@@ -279,7 +277,7 @@ Partial Public Class KTVForm
         End If
 
         Q = 0
-        SetCrossOver(lowpass, tempv, sublpf, Q, H, EQno)
+        SetCrossOver(lowpass, slopeType, cornerFreq, Q, H, EQno)
         ' Type index 0 draws flat, whatever SetCrossOver computed.
         If HLpfTypeArray(idx).SelectedIndex = 0 Then
             For k = 0 To NF - 1
