@@ -236,7 +236,7 @@ Partial Public Class KTVForm
     End Sub
 
     Public Sub Connect_Click()
-        Dim Str(-1) As String
+        Dim PortNames(-1) As String
         Dim CMD(-1) As Byte
         Dim i As Integer
 
@@ -248,7 +248,7 @@ Partial Public Class KTVForm
 
         If SerialPort1.IsOpen Then SerialPort1.Close()
 
-        Str = SerialPort1.GetPortNames
+        PortNames = SerialPort.GetPortNames
         ' The handler is attached only once. Attaching it on every connect would process each
         ' received byte several times.
         Static Flag As Object = False
@@ -256,19 +256,19 @@ Partial Public Class KTVForm
             Flag = True
             AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
         End If
-        If Str.Length = 0 Then
+        If PortNames.Length = 0 Then
             MainForm.Text = SysName + "没发现任何串口，请检查！"
         Else
-            For i = 0 To Str.Length - 1
+            For i = 0 To PortNames.Length - 1
                 If SerialPort1.IsOpen Then SerialPort1.Close() '如果打开 则实现关闭
 
-                SerialPort1.PortName = Str(i)                  '设置端口名称
+                SerialPort1.PortName = PortNames(i)                  '设置端口名称
 
                 Try
                     SerialPort1.Open()                 '如执行失败进入catch语句
                 Catch ex As Exception
-                    MainForm.Text = SysName + Str(i) + "打开失败，请检查！"
-                    If i = Str.Length - 1 Then Exit Sub
+                    MainForm.Text = SysName + PortNames(i) + "打开失败，请检查！"
+                    If i = PortNames.Length - 1 Then Exit Sub
                     Continue For
                 End Try
                 SendEnable = True
@@ -290,12 +290,12 @@ Partial Public Class KTVForm
                 Thread.Sleep(100)
                 If TmpBuf(0) = 255 And TmpBuf(1) = &H55 And TmpBuf(2) = 3 And TmpBuf(3) = &H30 Then   '判断是否建立连接
 
-                    MainForm.Text = SysName + Str(i) + "连接成功，等待下载数据..."  '如是显示串口生成成功
+                    MainForm.Text = SysName + PortNames(i) + "连接成功，等待下载数据..."  '如是显示串口生成成功
                     Uart_OK = True
                     Exit For
                 Else
-                    MainForm.Text = SysName + Str(i) + "连接失败，请检查！"  '如果不成功则显示没连接成功
-                    If i = Str.Length - 1 Then Exit Sub                        '如果时最后一个串口没连接成功，则退出
+                    MainForm.Text = SysName + PortNames(i) + "连接失败，请检查！"  '如果不成功则显示没连接成功
+                    If i = PortNames.Length - 1 Then Exit Sub                        '如果时最后一个串口没连接成功，则退出
                 End If
             Next
 
@@ -319,9 +319,7 @@ Partial Public Class KTVForm
     Private Sub BypassEQ_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim CMD(4) As Byte
         Dim EQNo As Integer
-        Dim TButton As DevComponents.DotNetBar.ButtonX
         ' sender.tag is the band index into EQBypassArray and BypassEQFlag.
-        TButton = EQBypassArray.Item(sender.tag)
         BypassEQNo = sender.tag
 
         If BypassEQFlag(sender.tag) = True Then
@@ -331,7 +329,6 @@ Partial Public Class KTVForm
         End If
         ' The curve is redrawn before the command is sent. 1 means bypassed.
         DrawFreqResponse()
-        ReDim CMD(4)
         EQNo = sender.tag
         CMD(0) = 4
         CMD(1) = 9
@@ -367,11 +364,11 @@ Partial Public Class KTVForm
 
             Thread.Sleep(10)
             Upper = GainArray.Item(i + EQoffset)
-            Upper.SelectedIndex = 0 + 120
+            Upper.SelectedIndex = 120
             Thread.Sleep(10)
 
             Upper = QArray.Item(i + EQoffset)
-            Upper.SelectedIndex = EQ_QTab.Length - 1 - 10 '3.0
+            Upper.SelectedIndex = EQ_QTab.Length - 1 - 10 '0.707
             Thread.Sleep(10)
 
             EQTypeButton = True
@@ -386,7 +383,6 @@ Partial Public Class KTVForm
 
     Private Sub EchoRepeat_SelectedItemChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim CMD(4) As Byte
-        Dim EchoNo As Integer = sender.tag
 
         CMD(0) = 4
         CMD(1) = 2
