@@ -11,7 +11,7 @@ Partial Public Class KTVForm
     Dim LimiterThredholdArray As ArrayList
     Dim LimiterAttTimeArray As ArrayList
     Dim LimiterDecTimeArray As ArrayList
-    Dim LimiterRatioTimeArray As ArrayList
+    Dim LimiterRatioArray As ArrayList
     'HLpf
     'Mute Solo Volume
     Dim ControlInited As Boolean
@@ -187,14 +187,14 @@ Partial Public Class KTVForm
             DataSend(0) = 8
             DataSend(1) = 7
             DataSend(2) = i
-            Dim DomainUpDown As Object = LimiterThredholdArray(i)
-            DataSend(3) = DomainUpDown.Value
-            DomainUpDown = LimiterAttTimeArray(i)
-            DataSend(4) = DomainUpDown.Value
-            DomainUpDown = LimiterDecTimeArray(i)
-            DataSend(5) = DomainUpDown.Value
-            DomainUpDown = LimiterRatioTimeArray(i)
-            DataSend(6) = DomainUpDown.Value
+            Dim source As Object = LimiterThredholdArray(i)
+            DataSend(3) = source.Value
+            source = LimiterAttTimeArray(i)
+            DataSend(4) = source.Value
+            source = LimiterDecTimeArray(i)
+            DataSend(5) = source.Value
+            source = LimiterRatioArray(i)
+            DataSend(6) = source.Value
 
             CommandSend(DataSend)
         Next

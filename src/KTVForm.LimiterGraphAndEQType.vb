@@ -182,7 +182,7 @@ Partial Public Class KTVForm
                 If i = 0 Then
                     ud = CType(LimiterThredholdArray(Limiteroffset), DomainUpDown)
                     ud.SelectedIndex = 14 - level
-                    ud = CType(LimiterRatioTimeArray(Limiteroffset), DomainUpDown)
+                    ud = CType(LimiterRatioArray(Limiteroffset), DomainUpDown)
                     ' The ratio list runs in reverse order to LimiterRatio, hence the mirrored
                     ' index here and 40 - best below. LimiterRatio needs 41 entries.
                     ratio = LimiterRatio(ud.Items.Count - 1 - ud.SelectedIndex)
@@ -202,7 +202,7 @@ Partial Public Class KTVForm
                             best = j
                         End If
                     Next j
-                    ud = CType(LimiterRatioTimeArray(Limiteroffset), DomainUpDown)
+                    ud = CType(LimiterRatioArray(Limiteroffset), DomainUpDown)
                     ud.SelectedIndex = 40 - best
                 End If
             End If

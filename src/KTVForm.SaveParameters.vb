@@ -118,8 +118,8 @@ Partial Public Class KTVForm
         Next
 
         Dim r As Integer
-        For r = 0 To LimiterRatioTimeArray.Count - 1
-            Dim RatioTemp As TrackBar = LimiterRatioTimeArray(r)
+        For r = 0 To LimiterRatioArray.Count - 1
+            Dim RatioTemp As TrackBar = LimiterRatioArray(r)
             RxBuf(925 + r) = RatioTemp.Value
         Next
 
