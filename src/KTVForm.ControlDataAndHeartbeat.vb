@@ -84,7 +84,7 @@ Partial Public Class KTVForm
 
             selIndex = sender.selectedindex
         End If
-        CType(sender, System.Object).forecolor = Color.Red
+        sender.forecolor = Color.Red
     End Sub
 
     Private Sub EQ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -93,7 +93,7 @@ Partial Public Class KTVForm
             sender.selectedindex = selIndex
             sender.text = Trim(sender.text)
         End If
-        CType(sender, System.Object).forecolor = Color.Black
+        sender.forecolor = Color.Black
     End Sub
 
     Sub ListViewShow()

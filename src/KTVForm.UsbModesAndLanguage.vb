@@ -525,7 +525,7 @@ Partial Public Class KTVForm
         ' Strict Off. A stored frequency above Maximum leaves the control unchanged.
         Dim selA As Object
         For i2 As Integer = 2 To 2
-            selA = CType(HLpfFreqArray(i2), Object)
+            selA = HLpfFreqArray(i2)
             If (SYSREGn.HLPF_Freq(i2) <= selA.Maximum) Then
                 selA.Value = SYSREGn.HLPF_Freq(i2)
             End If
