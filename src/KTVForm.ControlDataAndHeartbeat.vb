@@ -31,9 +31,9 @@ Partial Public Class KTVForm
     Private Sub EQQ_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
 
         Dim SubResult As Double, CompareResult As Double, ActualIndex As Integer
-        Dim CurText As String, flag As Integer, SelectedObject, SelectedIndex
+        Dim CurText As String, pos As Integer, Item, ItemIndex
 
-        If e.KeyChar = Chr(13) Then 'criage Return
+        If e.KeyChar = Chr(13) Then 'carriage return
             CompareResult = 100000
             ActualIndex = 0
 
@@ -44,19 +44,19 @@ Partial Public Class KTVForm
                 Exit Sub
             End If
             ' Text after the first blank is dropped, so "2.5 x" is compared as 2.5.
-            flag = InStr(CurText, " ")
-            If flag <> 0 Then
-                CurText = Microsoft.VisualBasic.Left(CurText, flag - 1)
+            pos = InStr(CurText, " ")
+            If pos <> 0 Then
+                CurText = Microsoft.VisualBasic.Left(CurText, pos - 1)
 
             End If
-            For SelectedIndex = 0 To sender.Items.Count - 1
-                SelectedObject = sender.Items(SelectedIndex)
+            For ItemIndex = 0 To sender.Items.Count - 1
+                Item = sender.Items(ItemIndex)
                 SubResult = 0
                 Try
 
                     ' The late-bound subtraction converts both sides to numbers. Text that is not
                     ' a number throws and ends the search.
-                    SubResult = System.Math.Abs(CurText - SelectedObject)
+                    SubResult = System.Math.Abs(CurText - Item)
 
                 Catch ex As Exception
                     MsgBox("请输入正确的Q值格式，只能包含数字")
@@ -65,10 +65,10 @@ Partial Public Class KTVForm
                 ' Because the test is <=, the later item wins on a tie.
                 If SubResult <= CompareResult Then                     '绝对值最小
                     CompareResult = SubResult
-                    ActualIndex = SelectedIndex
+                    ActualIndex = ItemIndex
 
                 End If
-            Next SelectedIndex
+            Next ItemIndex
             sender.SelectedIndex = 0
             If ActualIndex <= sender.Items.Count - 1 Then
                 sender.SelectedIndex = ActualIndex
