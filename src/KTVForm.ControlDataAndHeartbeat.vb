@@ -122,22 +122,22 @@ Partial Public Class KTVForm
         ' Count - 2 leaves out the last frequency control, the same as the load loop in
         ' InitControlData.
         For i = 0 To FreqArray.Count - 2
-            Dim DomainUpDown As Object = FreqArray(i)
+            Dim source As Object = FreqArray(i)
             ' The list is in reverse order, so the sent index is Count - 1 - SelectedIndex. With
             ' 31 items, SelectedIndex 0 sends 30. InitControlData applies the same inversion.
-            Data = DomainUpDown.Items.Count - 1 - DomainUpDown.SelectedIndex
+            Data = source.Items.Count - 1 - source.SelectedIndex
             DataSend(2) = i
             DataSend(3) = Data And &HFF
             ' The 16-bit value is sent low byte first, so 300 becomes 2C 01.
             DataSend(4) = (Data >> 8) And &HFF
-            DomainUpDown = GainArray(i)
+            source = GainArray(i)
             ' This equals Count - 1 - SelectedIndex for a 361-entry list. SelectedIndex 0 sends
             ' 360, which is bytes 68 01.
-            Data = 360 - DomainUpDown.SelectedIndex
+            Data = 360 - source.SelectedIndex
             DataSend(5) = Data And &HFF
             DataSend(6) = (Data >> 8) And &HFF
-            DomainUpDown = QArray(i)
-            DataSend(7) = EQ_QTab.Length - 1 - DomainUpDown.SelectedIndex
+            source = QArray(i)
+            DataSend(7) = EQ_QTab.Length - 1 - source.SelectedIndex
             ID = EQType(i)
             DataSend(8) = ID
 
@@ -150,7 +150,7 @@ Partial Public Class KTVForm
             DataSend(1) = 4
             DataSend(2) = i
 
-            Dim DomainUpDown As Object = HLpfFreqArray(i)
+            Dim source As Object = HLpfFreqArray(i)
 
             Dim DataOffset As Integer
             ' Channels 9 to 14 are shifted by &H12A (298). A value of 10 sends 308, bytes 34 01.
@@ -163,7 +163,7 @@ Partial Public Class KTVForm
                 DataOffset = &H12A
             End If
 
-            Data = DomainUpDown.Value + DataOffset
+            Data = source.Value + DataOffset
             DataSend(3) = Data And &HFF
             DataSend(4) = (Data >> 8) And &HFF
 
