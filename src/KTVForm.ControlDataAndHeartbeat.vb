@@ -333,10 +333,7 @@ Partial Public Class KTVForm
             sendbuf(3) = SYSREGn.Phase(i)
             CommandSend(sendbuf)
         Next
-        ' Both arguments are Nothing when passed to the handler.
-        Dim sender As Object
-        Dim e As System.EventArgs
-        TabControl1_SelectedIndexChanged(sender, e)
+        TabControl1_SelectedIndexChanged(Nothing, Nothing)
         Dim TEXT As String
         TEXT = If(English = True, "USB data initialization complete!", "USB数据初始化完成！")
 
@@ -385,8 +382,6 @@ Partial Public Class KTVForm
             test(1) = &H30
             test(2) = 0
             test(3) = &H21
-            Dim DataSend() As Byte
-            DataSend = test
             UartHeartBeatTimer_Cnt = 0
             SendEnable = True
             RxCnt = 0
@@ -398,7 +393,7 @@ Partial Public Class KTVForm
 
             ControlInited = False
             UartHeartTest = True
-            CommandSend(DataSend)
+            CommandSend(test)
             ControlInited = True
             ' This runs on the form's thread through Invoke, so the form stops responding for 100
             ' ms each beat while the reply is awaited.
