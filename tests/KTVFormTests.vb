@@ -1,4 +1,4 @@
-''' <summary>KTVForm's pages and jobs, through the program as MainForm starts it.</summary>
+''' <summary>KTVForm's pages and what they do, through the program as MainForm starts it.</summary>
 Public Class KTVFormTests
 
     Private Shared Function CurvePixels(ByVal pic As PictureBox) As Integer
@@ -248,7 +248,7 @@ Public Class KTVFormTests
     End Sub
 
     <Fact>
-    Public Sub Rule_PeakingBandReachesItsGainAtItsFrequency()
+    Public Sub Filters_PeakingBandReachesItsGainAtItsFrequency()
         Dim peak = Run(Function()
                            Dim h(23, 420) As Double
                            KTV.SetPEQ(0, 1000, 0.707, 6, h, 0)
@@ -259,7 +259,7 @@ Public Class KTVFormTests
     End Sub
 
     <Fact>
-    Public Sub Rule_ButterworthCrossoverIsThreeDecibelsDownAtItsCorner()
+    Public Sub Filters_ButterworthCrossoverIsThreeDecibelsDownAtItsCorner()
         For Each slope As Integer In {1, 2, 3, 4}
             Dim order = slope
             Dim corner = Run(Function()
@@ -272,7 +272,7 @@ Public Class KTVFormTests
     End Sub
 
     <Fact>
-    Public Sub Rule_FrameCarriesTheLowByteOfTheSum()
+    Public Sub CommandSend_FrameCarriesTheLowByteOfTheSum()
         Connect()
         Run(Sub()
                 KTV.CommandSend(New Byte() {4, 1, 0, 200})
