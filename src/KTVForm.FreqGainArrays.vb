@@ -129,11 +129,11 @@ Partial Public Class KTVForm
             ' and index 361 is FreqTable(35).
             For j = 396 To 35 Step -1
                 If (FreqTable(j) < 1000) Then
-                    freqdomain.Items.Insert(396 - j, CType(FreqTable(j), String) & "Hz")
+                    freqdomain.Items.Insert(396 - j, FreqTable(j) & "Hz")
                 Else
                     ' Values of 1000 and up are shown in kHz, so a table value of 2500 becomes
                     ' "2.5kHz".
-                    freqdomain.Items.Insert(396 - j, CType(FreqTable(j) / 1000, String) & "kHz")
+                    freqdomain.Items.Insert(396 - j, FreqTable(j) / 1000 & "kHz")
                 End If
 
 

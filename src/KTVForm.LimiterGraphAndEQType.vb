@@ -180,9 +180,9 @@ Partial Public Class KTVForm
                 ' level -2 and index 16.
                 level = (44 - LimRect(0).Y) / 2.2 - 2
                 If i = 0 Then
-                    ud = CType(LimiterThredholdArray(Limiteroffset), DomainUpDown)
+                    ud = LimiterThredholdArray(Limiteroffset)
                     ud.SelectedIndex = 14 - level
-                    ud = CType(LimiterRatioArray(Limiteroffset), DomainUpDown)
+                    ud = LimiterRatioArray(Limiteroffset)
                     ' The ratio list runs in reverse order to LimiterRatio, hence the mirrored
                     ' index here and 40 - best below. LimiterRatio needs 41 entries.
                     ratio = LimiterRatio(ud.Items.Count - 1 - ud.SelectedIndex)
@@ -202,7 +202,7 @@ Partial Public Class KTVForm
                             best = j
                         End If
                     Next j
-                    ud = CType(LimiterRatioArray(Limiteroffset), DomainUpDown)
+                    ud = LimiterRatioArray(Limiteroffset)
                     ud.SelectedIndex = 40 - best
                 End If
             End If
@@ -284,12 +284,12 @@ Partial Public Class KTVForm
         ' type.
         EQType(sender.tag + EQoffset) = 0
 
-        bt = CType(TypePArray(sender.tag + EQoffset), DevComponents.DotNetBar.ButtonX)
+        bt = TypePArray(sender.tag + EQoffset)
         bt.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
 
-        bt = CType(TypeLSArray(sender.tag + EQoffset), DevComponents.DotNetBar.ButtonX)
+        bt = TypeLSArray(sender.tag + EQoffset)
         bt.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
-        bt = CType(TypeHSArray(sender.tag + EQoffset), DevComponents.DotNetBar.ButtonX)
+        bt = TypeHSArray(sender.tag + EQoffset)
         bt.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
         ' EQTypeButton is True only for the duration of this EQ_Changed call.
         EQTypeButton = True
@@ -298,11 +298,11 @@ Partial Public Class KTVForm
     End Sub
     Private Sub EQTypeLSChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim bt As DevComponents.DotNetBar.ButtonX
-        bt = CType(TypePArray(sender.tag + EQoffset), DevComponents.DotNetBar.ButtonX)
+        bt = TypePArray(sender.tag + EQoffset)
         bt.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
-        bt = CType(TypeLSArray(sender.tag + EQoffset), DevComponents.DotNetBar.ButtonX)
+        bt = TypeLSArray(sender.tag + EQoffset)
         bt.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
-        bt = CType(TypeHSArray(sender.tag + EQoffset), DevComponents.DotNetBar.ButtonX)
+        bt = TypeHSArray(sender.tag + EQoffset)
         bt.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
         EQType(sender.tag + EQoffset) = 1
         EQTypeButton = True
@@ -311,11 +311,11 @@ Partial Public Class KTVForm
     End Sub
     Private Sub EQTypeHSChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim bt As DevComponents.DotNetBar.ButtonX
-        bt = CType(TypePArray(sender.tag + EQoffset), DevComponents.DotNetBar.ButtonX)
+        bt = TypePArray(sender.tag + EQoffset)
         bt.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
-        bt = CType(TypeLSArray(sender.tag + EQoffset), DevComponents.DotNetBar.ButtonX)
+        bt = TypeLSArray(sender.tag + EQoffset)
         bt.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
-        bt = CType(TypeHSArray(sender.tag + EQoffset), DevComponents.DotNetBar.ButtonX)
+        bt = TypeHSArray(sender.tag + EQoffset)
         bt.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
         EQType(sender.tag + EQoffset) = 2
         EQTypeButton = True

@@ -327,7 +327,7 @@ Partial Public Class KTVForm
 
         ByteToStruct()
         InitControlData()
-        EQoffset = CByte(EQoffsetTbl(PageIndex))
+        EQoffset = EQoffsetTbl(PageIndex)
         SendEnable = True
     End Sub
 
@@ -396,9 +396,9 @@ Partial Public Class KTVForm
         Next
         Dim selA As DomainUpDown
         For i2 As Integer = 0 To 6
-            selA = CType(FreqArray(i2), DomainUpDown)
+            selA = FreqArray(i2)
             ' EQoffset is left on table entry 0. The caller restores it from PageIndex.
-            EQoffset = CByte(EQoffsetTbl(0))
+            EQoffset = EQoffsetTbl(0)
             Dim selV As UShort = SYSREGn.EQ_Freq(i2)
             If (selV <= selA.Items.Count - 1) Then
                 ' Lists run in reverse, so stored value 0 is the last item. With 10 items, value 3
@@ -408,8 +408,8 @@ Partial Public Class KTVForm
             End If
         Next
         For i3 As Integer = 0 To 6
-            selA = CType(GainArray(i3), DomainUpDown)
-            EQoffset = CByte(EQoffsetTbl(0))
+            selA = GainArray(i3)
+            EQoffset = EQoffsetTbl(0)
             Dim selV As UShort = SYSREGn.EQ_Gain(i3)
             If (selV <= selA.Items.Count - 1) Then
                 selA.SelectedIndex = selA.Items.Count - 1 - selV
@@ -418,8 +418,8 @@ Partial Public Class KTVForm
             End If
         Next
         For i4 As Integer = 0 To 6
-            selA = CType(QArray(i4), DomainUpDown)
-            EQoffset = CByte(EQoffsetTbl(0))
+            selA = QArray(i4)
+            EQoffset = EQoffsetTbl(0)
             If SYSREGn.EQ_Q(i4) <= EQ_QTab.Length - 1 Then
                 selA.SelectedIndex = EQ_QTab.Length - 1 - SYSREGn.EQ_Q(i4)
             End If
@@ -450,7 +450,7 @@ Partial Public Class KTVForm
         SendEnable = True
         ControlInited = savedControlInited
         ' Restores the offset for the visible page, because Mode_Change left it on entry 0.
-        EQoffset = CByte(EQoffsetTbl(PageIndex))
+        EQoffset = EQoffsetTbl(PageIndex)
     End Sub
 
 #End Region
@@ -467,17 +467,17 @@ Partial Public Class KTVForm
         Next
         Dim selA As DomainUpDown
         For i2 As Integer = 18 To 18 + 8
-            selA = CType(FreqArray(i2), DomainUpDown)
+            selA = FreqArray(i2)
             ' EQoffset is left on table entry 2. The caller restores it from PageIndex.
-            EQoffset = CByte(EQoffsetTbl(2))
+            EQoffset = EQoffsetTbl(2)
             Dim selV As UShort = SYSREGn.EQ_Freq(i2)
             If (selV <= selA.Items.Count - 1) Then
                 selA.SelectedIndex = selA.Items.Count - 1 - selV
             End If
         Next
         For i3 As Integer = 18 To 18 + 8
-            selA = CType(GainArray(i3), DomainUpDown)
-            EQoffset = CByte(EQoffsetTbl(2))
+            selA = GainArray(i3)
+            EQoffset = EQoffsetTbl(2)
             Dim selV As UShort = SYSREGn.EQ_Gain(i3)
             If (selV <= selA.Items.Count - 1) Then
                 selA.SelectedIndex = selA.Items.Count - 1 - selV
@@ -485,8 +485,8 @@ Partial Public Class KTVForm
             End If
         Next
         For i4 As Integer = 18 To 18 + 8
-            selA = CType(QArray(i4), DomainUpDown)
-            EQoffset = CByte(EQoffsetTbl(2))
+            selA = QArray(i4)
+            EQoffset = EQoffsetTbl(2)
             If SYSREGn.EQ_Q(i4) <= EQ_QTab.Length - 1 Then
                 selA.SelectedIndex = EQ_QTab.Length - 1 - SYSREGn.EQ_Q(i4)
 
@@ -510,7 +510,7 @@ Partial Public Class KTVForm
         Location1_Change()
         SendEnable = True
         ControlInited = savedControlInited
-        EQoffset = CByte(EQoffsetTbl(PageIndex))
+        EQoffset = EQoffsetTbl(PageIndex)
     End Sub
 #End Region
 
@@ -552,7 +552,7 @@ Partial Public Class KTVForm
         SubMode_Change()
         SendEnable = True
         ControlInited = savedControlInited
-        EQoffset = CByte(EQoffsetTbl(PageIndex))
+        EQoffset = EQoffsetTbl(PageIndex)
     End Sub
 #End Region
 

@@ -285,7 +285,7 @@ Partial Public Class KTVForm
         SendEnable = False
         ByteToStruct()
         InitControlData()
-        EQoffset = CByte(EQoffsetTbl(PageIndex))
+        EQoffset = EQoffsetTbl(PageIndex)
         SendEnable = True
     End Sub
 
@@ -299,7 +299,7 @@ Partial Public Class KTVForm
         Dim savedEQno As Byte
         Dim i As Integer
         PageIndex = tabcontol.SelectedIndex
-        EQoffset = CByte(EQoffsetTbl(PageIndex))
+        EQoffset = EQoffsetTbl(PageIndex)
         EQcnt = 9
         PointCnt = PointCntTbl(PageIndex)
         BypassEQNo = PageIndex
