@@ -10,10 +10,10 @@ Public Class SystemForm
     Public PCRecall As Boolean
 
     Private Sub SaveMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMode.Click
-        Dim temp(4) As Byte
-        temp(0) = &H3
-        temp(1) = &H39
-        KTVForm.CommandSend(temp)
+        Dim cmd(4) As Byte
+        cmd(0) = &H3
+        cmd(1) = &H39
+        KTVForm.CommandSend(cmd)
         If KTVForm.English Then
             MsgBox("Save current parameters to device success!")
         Else
@@ -22,17 +22,17 @@ Public Class SystemForm
     End Sub
 
     Private Sub RecallMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecallMode.Click
-        Dim temp(3) As Byte
-        temp(0) = &H3
-        temp(1) = &H38
-        temp(2) = 0
-        temp(3) = 0
+        Dim cmd(3) As Byte
+        cmd(0) = &H3
+        cmd(1) = &H38
+        cmd(2) = 0
+        cmd(3) = 0
         ' Returns before SendEnable is touched when nothing is selected.
         If DeviceModeSel.SelectedIndex < 0 Then Exit Sub
         KTVForm.SendEnable = True
         ' Index 0 to 5 maps to entries "1-" to "6-".
-        temp(2) = CByte(DeviceModeSel.SelectedIndex)
-        KTVForm.CommandSend(temp)
+        cmd(2) = CByte(DeviceModeSel.SelectedIndex)
+        KTVForm.CommandSend(cmd)
         ' Keeps the local buffer in step with the mode just sent, so the reconnect below does not
         ' start from the old mode index.
         KTVForm.RxBuf(1374) = CByte(DeviceModeSel.SelectedIndex)
@@ -47,17 +47,17 @@ Public Class SystemForm
         Dim fileDir As String = GetCurrentDirectory()
         Dim filename As String
         Dim file() As String
-        Dim filefind As String
+        Dim replaceQuestion As String
         Dim filestreamw As StreamWriter
         Dim i As Integer
         fileDir &= "\audio.presets"  '获取当前目录
         file = System.IO.Directory.GetFiles(fileDir)  '获取所有文件
         If KTVForm.English Then
             filename = "Enter the parameter name first!"
-            filefind = "Do you want to replace the original parameter '"
+            replaceQuestion = "Do you want to replace the original parameter '"
         Else
             filename = "请先输入参数名称！"
-            filefind = "是否替换原来的参数‘"
+            replaceQuestion = "是否替换原来的参数‘"
         End If
         If PCModeName.Text = "" Then
             MsgBox(filename)
@@ -66,7 +66,7 @@ Public Class SystemForm
         For Each fil As String In file
             filename = Path.GetFileName(fil)
             If filename = PCModeName.Text & If(Strings.Right(PCModeName.Text, 6) = ".audio", "", ".audio") Then
-                If MsgBox(filefind & filename & "’？", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
+                If MsgBox(replaceQuestion & filename & "’？", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
             End If
@@ -134,16 +134,16 @@ Public Class SystemForm
     ''' </summary>
     Private Sub UploadToDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadToDevice.Click, ListView1.DoubleClick
         Dim fileDir As String
-        Dim temp As String
+        Dim message As String
         Dim i As Integer
         Dim filestreamr As StreamReader
         If KTVForm.English Then
-            temp = "Please select a parameter!"
+            message = "Please select a parameter!"
         Else
-            temp = "请选择一项参数!"
+            message = "请选择一项参数!"
         End If
         If ListView1.SelectedItems.Count = 0 Then
-            MsgBox(temp)
+            MsgBox(message)
             Exit Sub
         End If
         fileDir = GetCurrentDirectory()
@@ -188,15 +188,15 @@ Public Class SystemForm
 
     Private Sub DeletePreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelectMode.Click
         Dim fileDir As String
-        Dim temp As String
+        Dim message As String
         Dim answer As MsgBoxResult
         If ListView1.SelectedItems.Count > 0 Then
             If KTVForm.English Then
-                temp = "Do you really want to delete this parameter?"
+                message = "Do you really want to delete this parameter?"
             Else
-                temp = "您确定要删掉该模式？"
+                message = "您确定要删掉该模式？"
             End If
-            answer = MsgBox(temp, MsgBoxStyle.YesNoCancel)
+            answer = MsgBox(message, MsgBoxStyle.YesNoCancel)
             ' Only Yes deletes; No and Cancel leave the file.
             If answer = MsgBoxResult.Yes Then
                 fileDir = GetCurrentDirectory()
