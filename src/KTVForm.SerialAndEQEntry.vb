@@ -251,9 +251,9 @@ Partial Public Class KTVForm
         PortNames = SerialPort.GetPortNames
         ' The handler is attached only once. Attaching it on every connect would process each
         ' received byte several times.
-        Static Flag As Object = False
-        If Flag = False Then
-            Flag = True
+        Static HandlerAdded As Object = False
+        If HandlerAdded = False Then
+            HandlerAdded = True
             AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
         End If
         If PortNames.Length = 0 Then

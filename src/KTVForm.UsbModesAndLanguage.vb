@@ -221,7 +221,7 @@ Partial Public Class KTVForm
         SendEnable = True
     End Sub
 
-    Private Sub PaneEchoA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+    Private Sub EchoRevPane_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
     PaneEchoA.DoubleClick, PaneRevB.DoubleClick, PaneEchoB.DoubleClick, PaneRevA.DoubleClick
         ' Tag must convert to Byte, or CByte throws.
         EchoRevEQNo = CByte(sender.tag)
